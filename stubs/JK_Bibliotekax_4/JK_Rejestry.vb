@@ -3,7 +3,7 @@
 Imports Microsoft.Win32
 
 Public Module JK_Rejestry
-    Public ReadOnly Rejestr_Klucz As String = "Software\JK\" & Reflection.Assembly.GetEntryAssembly().GetName().Name
+    Public ReadOnly Rejestr_Klucz As String = "Software\JK\" & If(Reflection.Assembly.GetEntryAssembly()?.GetName().Name, "JK")
 
     ''' <summary>
     ''' The program's parameters, each with its default and group; the base form's options window

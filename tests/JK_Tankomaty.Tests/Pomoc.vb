@@ -1,0 +1,125 @@
+' Test helpers: one UI thread for every test, the test database and settings, and driving the
+' program's dialogs.
+Imports System.Collections.Concurrent
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports Npgsql
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module Pomoc
+    Private ReadOnly Kolejka As New BlockingCollection(Of Action)
+    Private ReadOnly Watek_UI As Thread = Uruchom_Watek()
+    Public ReadOnly Katalog As String = Path.Combine(Path.GetTempPath(), "jk_testy")
+
+    Private Function Uruchom_Watek() As Thread
+        Dim t As New Thread(Sub()
+                                For Each a In Kolejka.GetConsumingEnumerable()
+                                    a()
+                                Next
+                            End Sub) With {.IsBackground = True}
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' Runs the test's body on the UI thread, on a clean database and settings.
+    ''' </summary>
+    Public Sub Na_UI(Cialo As Action)
+        Dim Blad As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
+        Using Gotowe As New ManualResetEventSlim
+            Kolejka.Add(Sub()
+                            Try
+                                Przygotuj()
+                                Cialo()
+                            Catch ex As Exception
+                                Blad = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                            Finally
+                                For Each f In Application.OpenForms.Cast(Of Form).ToList
+                                    f.Dispose()
+                                Next
+                                Gotowe.Set()
+                            End Try
+                        End Sub)
+            Gotowe.Wait()
+        End Using
+        If Blad IsNot Nothing Then Blad.Throw()
+    End Sub
+
+    ''' <summary>
+    ''' The test database anew from stubs/erp/schemat.sql, settings with the folders in a fresh
+    ''' temp folder and KAS polling off.
+    ''' </summary>
+    Private Sub Przygotuj()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(Rejestr_Klucz, False)
+        Rejestr_ZapiszPath("Połączenie", "Connection_Baza", "Data Source=127.0.0.1," & If(Environment.GetEnvironmentVariable("JK_ERP_PORT"), "55432") & ";Initial Catalog=jk_erp_testy;User ID=jk;Password=jk", False)
+        If Directory.Exists(Katalog) Then Directory.Delete(Katalog, True)
+        For Each k In {"Nowe", "Zapisane"}
+            Directory.CreateDirectory(Path.Combine(Katalog, k))
+            Rejestr_Zapisz("Ścieżka do " & If(k = "Nowe", "nowych", "zapisanych") & " plików KAS", Path.Combine(Katalog, k), False)
+        Next
+        Rejestr_Zapisz("Co ile sekund sprawdzać pliki KAS", "0", False)
+        Rejestr_Zapisz("Co ile sekund sprawdzać pliki TRS", "0", False)
+        Ustal_Connection(New Form, "", True)
+        Dim Schemat As String = Path.Combine(Path.GetDirectoryName(GetType(Pomoc).Assembly.Location), "..", "..", "..", "..", "..", "stubs", "erp", "schemat.sql")
+        Using cn = Polaczenie(), cmd As New NpgsqlCommand(File.ReadAllText(Schemat), cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        JK_Tankomaty.My.MyProject.Forms.Form1 = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Runs SQL on the test database with its values as @p0, @p1, ...; gives the rows.
+    ''' </summary>
+    Public Function Sql(Polecenie As String, ParamArray Wartosci() As Object) As DataTable
+        Return Tabela_Select_Parametry(Polecenie, Wartosci)
+    End Function
+
+    ''' <summary>
+    ''' The main window, as the program starts it (Form1's default instance), shown.
+    ''' </summary>
+    Public Function Okno_Glowne() As Form1
+        Dim f As Form1 = JK_Tankomaty.My.MyProject.Forms.Form1
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Once a form that Czy picks is shown, runs Akcja on it; returns what a message window said.
+    ''' </summary>
+    Public Sub Gdy_Otwarte(Czy As Func(Of Form, Boolean), Akcja As Action(Of Form))
+        Dim Zegar As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Zegar.Tick, Sub()
+                                   Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso Czy(x))
+                                   If f Is Nothing Then Exit Sub
+                                   Zegar.Dispose()
+                                   Akcja(f)
+                               End Sub
+        Zegar.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Closes the next message window and adds its text to Teksty.
+    ''' </summary>
+    Public Sub Zamknij_Komunikat(Teksty As List(Of String))
+        Gdy_Otwarte(Function(f) f.Name = "Form_Komunikat", Sub(f)
+                                                              Teksty.Add(f.Controls("Label_Tekst").Text)
+                                                              f.Close()
+                                                          End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Raises a control's protected On... event method, as a user's action does.
+    ''' </summary>
+    Public Sub Wywolaj(Kontrolka As Object, Metoda As String, Argument As EventArgs)
+        Kontrolka.GetType().GetMethod(Metoda, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Kontrolka, {Argument})
+    End Sub
+
+    Public Sub Kliknij(Kontrolka As Control)
+        Wywolaj(Kontrolka, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+    End Sub
+End Module
