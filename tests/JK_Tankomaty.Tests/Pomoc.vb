@@ -81,11 +81,38 @@ Public Module Pomoc
     ''' <summary>
     ''' The main window, as the program starts it (Form1's default instance), shown.
     ''' </summary>
-    Public Function Okno_Glowne() As Form1
+    Public Function Okno_Glowne(Optional Przed_Pokazaniem As Action = Nothing) As Form1
         Dim f As Form1 = JK_Tankomaty.My.MyProject.Forms.Form1
+        If Przed_Pokazaniem IsNot Nothing Then Przed_Pokazaniem()
         f.Show()
         Application.DoEvents()
         Return f
+    End Function
+
+    ''' <summary>
+    ''' A product in the ERP with its price (Nothing: none) and stock in warehouse 1 (Nothing: none).
+    ''' </summary>
+    Public Function Dodaj_Towar(Kod As String, Nazwa As String, Cena As Object, Zapas As Object) As Integer
+        Dim Id As Integer = Sql("insert into cdn.Towary (Twr_Kod, Twr_Nazwa) values (@p0, @p1) returning Twr_TwrId", Kod, Nazwa).Rows(0)(0)
+        If Cena IsNot Nothing Then Sql("insert into cdn.TwrCeny (TwC_TwrID, TwC_TwCNumer, TwC_Wartosc) values (@p0, 1, @p1) returning 1", Id, Cena)
+        If Zapas IsNot Nothing Then Sql("insert into cdn.TwrZasoby (TwZ_TwrID, TwZ_MagID, TwZ_Data, TwZ_Ilosc) values (@p0, 1, current_date - 1, @p1) returning 1", Id, Zapas)
+        Return Id
+    End Function
+
+    ''' <summary>
+    ''' A dispenser sale waiting for payment, as the KAS import writes it.
+    ''' </summary>
+    Public Sub Dodaj_Tankowanie(Guid As String, Dystrybutor As Integer, Id_Produktu As Integer, TwrID As Integer, Ilosc As Decimal, Cena As Decimal)
+        Sql("insert into dbo.JK_Tankomaty (JK_Tankomaty_Guid, JK_Tankomaty_Dystrybutor, JK_Tankomaty_ID_Produktu, JK_Tankomaty_TwrID, JK_Tankomaty_Ilosc, JK_Tankomaty_Cena, JK_Tankomaty_Wartosc) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6) returning 1",
+            Guid, Dystrybutor.ToString, Id_Produktu, TwrID, Ilosc, Cena, Math.Round(Ilosc * Cena, 2))
+    End Sub
+
+    Public Function Kafelek(f As Form1, Guid As String) As Tankomat1
+        Return f.FlowLayoutPanel1.Controls(Guid)
+    End Function
+
+    Public Function Kolumna(DGV As DataGridView, Nazwa As String) As List(Of Object)
+        Return DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(Nazwa).Value).ToList
     End Function
 
     ''' <summary>
