@@ -25,7 +25,7 @@ Partial Public Class Form1
                 ' The file name carries the data. Characters 1-2 are the dispenser, 3-4 the
                 ' product ID, 5-10 the quantity and 18-21 the price, both in hundredths.
                 ' Characters 11-17 are not read.
-                Nazwa_Pliku = Mid(foundFile, InStrRev(foundFile, "\") + 1).Trim
+                Nazwa_Pliku = Path.GetFileName(foundFile).Trim
 
                 'Szukanie ID Towaru
                 Select Case Mid(Nazwa_Pliku, 3, 2)

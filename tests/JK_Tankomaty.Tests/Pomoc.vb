@@ -31,12 +31,24 @@ Public Module Pomoc
         Dim Blad As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
         Using Gotowe As New ManualResetEventSlim
             Kolejka.Add(Sub()
+                            ' A message no test waits for is closed after a while and fails the test.
+                            Dim Nieoczekiwane As New List(Of String)
+                            Dim Straz As New System.Windows.Forms.Timer With {.Interval = 3000}
+                            AddHandler Straz.Tick, Sub()
+                                                       For Each k In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Name = "Form_Komunikat").ToList
+                                                           Nieoczekiwane.Add(k.Controls("Label_Tekst").Text)
+                                                           k.Close()
+                                                       Next
+                                                   End Sub
+                            Straz.Start()
                             Try
                                 Przygotuj()
                                 Cialo()
+                                Assert.Empty(Nieoczekiwane)
                             Catch ex As Exception
                                 Blad = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
                             Finally
+                                Straz.Dispose()
                                 For Each f In Application.OpenForms.Cast(Of Form).ToList
                                     f.Dispose()
                                 Next
