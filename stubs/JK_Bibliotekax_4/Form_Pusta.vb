@@ -14,7 +14,11 @@ Public Class Form_Pusta
     ''' </summary>
     <Browsable(False)> Protected Friend _Form_Opcje As New Form With {.Text = "Opcje", .StartPosition = FormStartPosition.CenterParent}
 
+    ''' <summary>
+    ''' The form sees the keys first, so its KeyDown handler serves the shortcut keys.
+    ''' </summary>
     Public Sub New()
+        KeyPreview = True
         SS_Gorny.Items.Add(TSB_Opcje)
         SS_Dolny.Items.Add(TSL_Status)
         Controls.Add(SS_Gorny)

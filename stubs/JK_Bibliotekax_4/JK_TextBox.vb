@@ -175,7 +175,12 @@ Public Class JK_TextBox
         End Select
     End Sub
 
+    ''' <summary>
+    ''' The marker follows the value as it changes and when the box is left; the handlers of the
+    ''' events that follow may set it otherwise.
+    ''' </summary>
     Private Sub _TextBox_TextChanged(sender As Object, e As EventArgs) Handles _TextBox.TextChanged
+        Validated_PictureBox_Visible = Not Validated_OK
         OnTextChanged(e)
         RaiseEvent Event_TextBox_TextChanged(e)
     End Sub

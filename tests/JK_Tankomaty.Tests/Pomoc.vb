@@ -119,6 +119,10 @@ Public Module Pomoc
             Guid, Dystrybutor.ToString, Id_Produktu, TwrID, Ilosc, Cena, Math.Round(Ilosc * Cena, 2))
     End Sub
 
+    Public Function Dodaj_Kontrahenta(Kod As String, NIP As String, Nazwa As String) As Integer
+        Return Sql("insert into cdn.Kontrahenci (Knt_Kod, Knt_NIP, Knt_Nazwa1, Knt_KodPocztowy, Knt_Miasto, Knt_Ulica, Knt_NrDomu) values (@p0, @p1, @p2, '00-001', 'Warszawa', 'Prosta', '1') returning Knt_KntId", Kod, NIP, Nazwa).Rows(0)(0)
+    End Function
+
     Public Function Kafelek(f As Form1, Guid As String) As Tankomat1
         Return f.FlowLayoutPanel1.Controls(Guid)
     End Function
