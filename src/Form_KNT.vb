@@ -186,7 +186,7 @@ Public Class Form_KNT
     End Sub
 
     Private Sub Wczytaj_DGV_KNT()
-        oo()
+        JKDGV_Knt.Odswiez_DGV(Nothing)
     End Sub
 
     ''' <summary>
@@ -252,14 +252,14 @@ Public Class Form_KNT
             _KntID = DGV_Knt.Rows(DGV_Knt.SelectedCells(0).RowIndex).Cells("KntID").Value
 
             With New Form_Nowy_KNT
-                .JK_TextBox_NIP.Text = DGV_Knt.SelectedRows(0).Cells("DGV_KNT_NIP").Value
-                .JK_TextBox_Nazwa.Text = DGV_Knt.SelectedRows(0).Cells("DGV_KNT_Nazwa").Value
-                .JK_TextBox_Miasto.Text = DGV_Knt.SelectedRows(0).Cells("DGV_KNT_Adres").Value
-                .JK_TextBox_Kod_P.Text = DGV_Knt.SelectedRows(0).Cells("DGV_KNT_Adres").Value
-                .JK_TextBox_Ulica.Text = DGV_Knt.SelectedRows(0).Cells("DGV_KNT_Adres").Value
-                .JK_TextBox_Nr_Domu.Text = DGV_Knt.SelectedRows(0).Cells("DGV_KNT_Adres").Value
-                .JK_TextBox_Nr_Lokalu.Text = DGV_Knt.SelectedRows(0).Cells("DGV_KNT_Adres").Value
-                .JK_TextBox_Nr_Samochodu.Text = DGV_Knt.SelectedRows(0).Cells("DGV_KNT_Adres").Value
+                .JK_TextBox_NIP.Text = DGV_Knt.SelectedRows(0).Cells("NIP").Value
+                .JK_TextBox_Nazwa.Text = DGV_Knt.SelectedRows(0).Cells("Nazwa").Value
+                .JK_TextBox_Miasto.Text = DGV_Knt.SelectedRows(0).Cells("Adres").Value
+                .JK_TextBox_Kod_P.Text = DGV_Knt.SelectedRows(0).Cells("Adres").Value
+                .JK_TextBox_Ulica.Text = DGV_Knt.SelectedRows(0).Cells("Adres").Value
+                .JK_TextBox_Nr_Domu.Text = DGV_Knt.SelectedRows(0).Cells("Adres").Value
+                .JK_TextBox_Nr_Lokalu.Text = DGV_Knt.SelectedRows(0).Cells("Adres").Value
+                .JK_TextBox_Nr_Samochodu.Text = DGV_Knt.SelectedRows(0).Cells("NrSamochodu").Value
 
                 If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     _NIP = .JK_TextBox_NIP.Text

@@ -12,4 +12,4 @@ sleep 1
 RUNNER=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 export HOME=$(mktemp -d) LANG=pl_PL.UTF-8 MONO_IOMAP=all
 WYNIK="$TU/tests/JK_Tankomaty.Tests/bin/Debug/net48"
-mono "$RUNNER" "$WYNIK/JK_Tankomaty.Tests.dll" -noappdomain "$@"
+timeout 1200 mono "$RUNNER" "$WYNIK/JK_Tankomaty.Tests.dll" -noappdomain "$@"

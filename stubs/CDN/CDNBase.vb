@@ -32,7 +32,7 @@ Namespace CDNBase
 
     Public Class Session
         Friend Polaczenie As String
-        ' What AddNew made in this session; Save writes it in this order, again on every Save.
+        ' What AddNew made and Item found in this session; Save writes it in this order, on every Save.
         Private ReadOnly Dodane As New List(Of Obiekt)
 
         Public Function CreateObject(Nazwa As String, Optional Parametr As Object = Nothing) As Object
@@ -69,12 +69,20 @@ Namespace CDNBase
         ''' The first row the query gives; no row throws, as the host does when nothing is found.
         ''' </summary>
         Friend Function Wiersz(Sql As String) As DataRow
-            Dim t As New DataTable
-            Using da As New NpgsqlDataAdapter(Sql, Polaczenie)
-                da.Fill(t)
-            End Using
+            Dim t As DataTable = Tabela(Sql)
             If t.Rows.Count = 0 Then Throw New InvalidOperationException("Nie znaleziono obiektu: " & Sql)
             Return t.Rows(0)
+        End Function
+
+        Friend Function Tabela(Sql As String, ParamArray Wartosci() As Object) As DataTable
+            Dim t As New DataTable
+            Using da As New NpgsqlDataAdapter(Sql, Polaczenie)
+                For i = 0 To Wartosci.Length - 1
+                    da.SelectCommand.Parameters.AddWithValue("p" & i, Wartosci(i))
+                Next
+                da.Fill(t)
+            End Using
+            Return t
         End Function
     End Class
 
@@ -129,6 +137,7 @@ Namespace CDNBase
                 Dim o As New T
                 o.Sesja = Sesja
                 o.Wczytaj(Sesja.Wiersz("select * from " & o.Tabela & " where " & Filtr & " order by " & o.Klucz & " limit 1"))
+                Sesja.Dodaj(o)
                 Return o
             End Get
         End Property

@@ -31,6 +31,9 @@ Namespace CDNHeal
             Nazwa1 = Tekst(w, "Knt_Nazwa1") : Nazwa2 = Tekst(w, "Knt_Nazwa2") : Nazwa3 = Tekst(w, "Knt_Nazwa3")
             KodPocztowy = Tekst(w, "Knt_KodPocztowy") : Miasto = Tekst(w, "Knt_Miasto") : Ulica = Tekst(w, "Knt_Ulica")
             NrDomu = Tekst(w, "Knt_NrDomu") : NrLokalu = Tekst(w, "Knt_NrLokalu")
+            For Each a As DataRow In Sesja.Tabela("select KnA_DeAId, KnA_WartoscTxt from cdn.KntAtrybuty where KnA_PodmiotTyp = 1 and KnA_PodmiotId = @p0 order by KnA_KnAId", ID).Rows
+                Atrybuty.Add(New KntAtrybut With {.DefAtrybut = New DefAtrybut With {.ID = a(0)}, .Wartosc = Tekst(a, "KnA_WartoscTxt")})
+            Next
         End Sub
 
         Friend Overrides Sub Zapisz(cn As NpgsqlConnection)

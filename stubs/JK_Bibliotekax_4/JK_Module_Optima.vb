@@ -22,13 +22,15 @@ Public Module JK_Module_Optima
     End Function
 
     ''' <summary>
-    ''' Adds the counterparty (code = NIP) with its attributes, each by its definition's code, and
-    ''' returns it; Nothing, after a message, when it isn't saved.
+    ''' Adds the counterparty (code = NIP), or changes the one with this NIP, with its attributes,
+    ''' each by its definition's code, and returns it; Nothing, after a message, when it isn't saved.
     ''' </summary>
     Public Function JK_OPT_Dodaj_KNT(Login As CDNBase.Login, Sesja As CDNBase.Session, P As JK_Struktury.Podmiot) As Object
         Try
-            Dim Knt = Sesja.CreateObject("CDN.Kontrahenci").AddNew
-            Knt.Akronim = If(P.NIP <> "", P.NIP, Left(P.Nazwa, 20))
+            Dim Kontrahenci = Sesja.CreateObject("CDN.Kontrahenci")
+            Dim Jest As DataTable = Tabela_Select_Parametry("select Knt_KntId from cdn.Kontrahenci where Knt_NIP = @p0 and Knt_NIP <> '' order by 1", P.NIP)
+            Dim Knt As CDNHeal.Kontrahent = If(Jest.Rows.Count > 0, Kontrahenci.Item("Knt_KntId = " & Jest.Rows(0)(0)), Kontrahenci.AddNew)
+            If Jest.Rows.Count = 0 Then Knt.Akronim = If(P.NIP <> "", P.NIP, Left(P.Nazwa, 20))
             Knt.NIP = P.NIP
             Knt.NIPKraj = P.NIP_Kraj
             Knt.Nazwa1 = P.Nazwa1
@@ -41,6 +43,7 @@ Public Module JK_Module_Optima
             Knt.NrLokalu = P.Adres.NrLokalu
             For Each a In P.Atrybuty_Class.Atrybuty
                 Dim Id As Integer = Tabela_Select_Parametry("select DeA_DeAId from cdn.DefAtrybuty where DeA_Kod = @p0", a.Kod).Rows(0)(0)
+                Knt.Atrybuty.RemoveAll(Function(x) x.DefAtrybut.ID = Id)
                 Dim Atrybut = Knt.Atrybuty.AddNew
                 Atrybut.DefAtrybut = Sesja.CreateObject("CDN.DefAtrybuty").Item("DeA_DeAId = " & Id)
                 Atrybut.Wartosc = a.Wartosc

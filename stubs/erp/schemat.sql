@@ -33,11 +33,11 @@ create table cdn.TwrZasoby (TwZ_TwZId serial primary key, TwZ_TwrID int not null
 create table cdn.Magazyny (Mag_MagID serial primary key, Mag_Symbol varchar(20) not null);
 
 create table cdn.Kontrahenci (Knt_KntId serial primary key, Knt_Kod varchar(50) not null default '',
-  Knt_NIP varchar(20) not null default '', Knt_NipKraj varchar(2) not null default '',
+  Knt_NIP varchar(50) not null default '', Knt_NipKraj varchar(2) not null default '',
   Knt_Nazwa1 varchar(255) not null default '', Knt_Nazwa2 varchar(255) not null default '',
-  Knt_Nazwa3 varchar(255) not null default '', Knt_KodPocztowy varchar(10) not null default '',
-  Knt_Miasto varchar(50) not null default '', Knt_Ulica varchar(100) not null default '',
-  Knt_NrDomu varchar(20) not null default '', Knt_NrLokalu varchar(20) not null default '');
+  Knt_Nazwa3 varchar(255) not null default '', Knt_KodPocztowy varchar(255) not null default '',
+  Knt_Miasto varchar(255) not null default '', Knt_Ulica varchar(255) not null default '',
+  Knt_NrDomu varchar(255) not null default '', Knt_NrLokalu varchar(255) not null default '');
 create table cdn.DefAtrybuty (DeA_DeAId serial primary key, DeA_Kod varchar(50) not null, DeA_Typ int not null default 1);
 create table cdn.KntAtrybuty (KnA_KnAId serial primary key, KnA_DeAId int not null, KnA_PodmiotId int not null,
   KnA_PodmiotTyp int not null default 1, KnA_WartoscTxt varchar(255) not null default '');

@@ -10,6 +10,8 @@ Imports Npgsql
 
 Public Module Pomoc
     Private ReadOnly Kolejka As New BlockingCollection(Of Action)
+    Private ReadOnly Zegary As New List(Of IDisposable)
+    Private ReadOnly Bledy_W_Oknach As New List(Of Runtime.ExceptionServices.ExceptionDispatchInfo)
     Private ReadOnly Watek_UI As Thread = Uruchom_Watek()
     Public ReadOnly Katalog As String = Path.Combine(Path.GetTempPath(), "jk_testy")
 
@@ -31,31 +33,36 @@ Public Module Pomoc
         Dim Blad As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
         Using Gotowe As New ManualResetEventSlim
             Kolejka.Add(Sub()
-                            ' A message no test waits for is closed after a while and fails the test.
+                            ' A message no test waits for is closed after a while, with the dialogs under it, and
+                            ' fails the test.
                             Dim Nieoczekiwane As New List(Of String)
                             Dim Straz As New System.Windows.Forms.Timer With {.Interval = 3000}
                             AddHandler Straz.Tick, Sub()
                                                        For Each k In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Name = "Form_Komunikat").ToList
                                                            Nieoczekiwane.Add(k.Controls("Label_Tekst").Text)
-                                                           k.Close()
                                                        Next
+                                                       If Nieoczekiwane.Count > 0 Then Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList.ForEach(Sub(x) x.Close())
                                                    End Sub
                             Straz.Start()
                             Try
                                 Przygotuj()
                                 Cialo()
+                                If Bledy_W_Oknach.Count > 0 Then Bledy_W_Oknach(0).Throw()
                                 Assert.Empty(Nieoczekiwane)
                             Catch ex As Exception
                                 Blad = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
                             Finally
                                 Straz.Dispose()
+                                Zegary.ForEach(Sub(z) z.Dispose())
+                                Zegary.Clear()
+                                Bledy_W_Oknach.Clear()
                                 For Each f In Application.OpenForms.Cast(Of Form).ToList
                                     f.Dispose()
                                 Next
                                 Gotowe.Set()
                             End Try
                         End Sub)
-            Gotowe.Wait()
+            If Not Gotowe.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("Okno programu czeka na odpowiedź.")
         End Using
         If Blad IsNot Nothing Then Blad.Throw()
     End Sub
@@ -136,11 +143,18 @@ Public Module Pomoc
     ''' </summary>
     Public Sub Gdy_Otwarte(Czy As Func(Of Form, Boolean), Akcja As Action(Of Form))
         Dim Zegar As New System.Windows.Forms.Timer With {.Interval = 50}
+        Zegary.Add(Zegar)
         AddHandler Zegar.Tick, Sub()
                                    Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso Czy(x))
                                    If f Is Nothing Then Exit Sub
                                    Zegar.Dispose()
-                                   Akcja(f)
+                                   Try
+                                       Akcja(f)
+                                   Catch ex As Exception
+                                       ' A failed check closes the window, and the test fails with it.
+                                       Bledy_W_Oknach.Add(Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex))
+                                       f.Close()
+                                   End Try
                                End Sub
         Zegar.Start()
     End Sub
