@@ -225,9 +225,9 @@ Partial Public Class Form1
                     Raport = JK_OPT_Sesja.CreateObject("CDN.RaportyKB").AddNew
 
                     Raport.Rachunek = Rachunek
-                    Raport.DataOtw = Wyciag.Data_Wyciagu
+                    Raport.DataOtw = Date.ParseExact(Wyciag.Data_Wyciagu, "yyMMdd", Nothing)
                     Raport.NumerObcy = Wyciag.Numer_Wyciągu
-                    Raport.DataZam = Wyciag.Data_Wyciagu
+                    Raport.DataZam = Date.ParseExact(Wyciag.Data_Wyciagu, "yyMMdd", Nothing)
                     Raport.Zamkniety = 0
 
                     ' The report is saved before its entries are added. It is saved again once

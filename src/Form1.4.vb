@@ -124,12 +124,13 @@ Partial Public Class Form1
                         ' whose decimal separator is a comma.
                         zapis.Kierunek = element_J.Kierunek
                         zapis.KwotaKierunkowa = New Decimal(CDbl(element_J.Kwota.ToString().Replace(".", ",")))
-                        ' In demo mode the inner loop ends once the running count over the
-                        ' whole statement reaches 10. Exit For leaves only this inner loop.
+                        ' In demo mode the loops end once the running count over the whole
+                        ' statement reaches 10.
                         If _Czy_Wersja_Demo And ilosc_zrobionych_zapisow >= 10 Then
                             Exit For
                         End If
                     Next
+                    If _Czy_Wersja_Demo And ilosc_zrobionych_zapisow >= 10 Then Exit For
                 Next
             Catch ex As Exception
                 If Not IsNothing(ex.InnerException) Then
