@@ -52,13 +52,15 @@ Public Class JKDGV_Class
         DGV.AutoGenerateColumns = False
         DGV.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         DGV.MultiSelect = False
+        ' Rows at least as tall as the font needs: Mono draws no text in a lower row.
+        DGV.RowTemplate.Height = Math.Max(DGV.RowTemplate.Height, DGV.Font.Height + 9)
         DGV.Columns.Clear()
         For Each k In Kolumny
             Dim c As New DataGridViewTextBoxColumn With {.Name = k.SQL_DataColumn_Alias, .DataPropertyName = k.SQL_DataColumn_Alias,
                                                          .HeaderText = k.DGV_ColumnHeaderText, .Visible = k.DGV_DomyslnieWidoczna}
             If k.DGV_WrapMode Then c.DefaultCellStyle.WrapMode = DataGridViewTriState.True
             c.DefaultCellStyle.Alignment = k.DGV_CellAlignment
-            c.DefaultCellStyle.Format = k.DGV_Display_Format
+            c.DefaultCellStyle.Format = k.DGV_Display_Format & ""
             DGV.Columns.Add(c)
         Next
         DGV.ContextMenuStrip = New ContextMenuStrip
