@@ -1,6 +1,5 @@
 ' Replacement for the maker's library JK_Bibliotekax_4 (not available here): the base form of the
 ' program's windows, with its top and bottom strips, status label and options window.
-Imports System.ComponentModel
 
 Public Class Form_Pusta
     Inherits Form
@@ -12,7 +11,7 @@ Public Class Form_Pusta
     ''' <summary>
     ''' The options window: the parameters registered with MyApp_Par_Dodatkowe, opened by "Opcje".
     ''' </summary>
-    <Browsable(False)> Protected Friend _Form_Opcje As New Form With {.Text = "Opcje", .StartPosition = FormStartPosition.CenterParent}
+    Protected Friend _Form_Opcje As New Form With {.Text = "Opcje", .StartPosition = FormStartPosition.CenterParent}
 
     ''' <summary>
     ''' The form sees the keys first, so its KeyDown handler serves the shortcut keys.
