@@ -47,10 +47,10 @@ Public Class JK_TextBox
 
     Public Property CurrentText As String
         Get
-            Return _TextBox.Text
+            Return Text
         End Get
         Set(value As String)
-            _TextBox.Text = value
+            Text = value
         End Set
     End Property
 
