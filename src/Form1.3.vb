@@ -63,9 +63,7 @@ Partial Public Class Form1
         Podmioty = JK_OPT_Sesja.CreateObject("CDN.Kontrahenci", Nothing)
         Dokument.Podmiot = Podmioty(" Knt_NIP = '" & pom.JK_TextBox_Pod_NIP.Text.Replace("'", "''") & "' ")
         Podmioty2 = JK_OPT_Sesja.CreateObject("CDN.Kontrahenci", Nothing)
-        ' This assignment replaces the one above, so the document ends up with the counterparty
-        ' found by the Odb NIP.
-        Dokument.Podmiot = Podmioty2(" Knt_NIP = '" & pom.JK_TextBox_Odb_NIP.Text.Replace("'", "''") & "' ")
+        Dokument.Odbiorca = Podmioty2(" Knt_NIP = '" & pom.JK_TextBox_Odb_NIP.Text.Replace("'", "''") & "' ")
 
         ' Płatności dokumentu
         Dokument.TypNB = 2

@@ -51,7 +51,7 @@ Partial Public Class Form1
             Try
                 Dim element As JK_MT940_Pozycja
                 For Each element In pom_Wyciag.Pozycje
-                    Dim ilosc_elementow As Integer = element.Elementy.Length
+                    Dim ilosc_elementow As Integer = pom_Wyciag.Pozycje.Sum(Function(p) p.Elementy.Length)
                     Dim element_J As JK_MT940_Pozycja_Element
                     For Each element_J In element.Elementy
                         ilosc_zrobionych_zapisow += 1
@@ -119,11 +119,8 @@ Partial Public Class Form1
                             oo()
                         End If
 
-                        ' The amount goes through text: "." becomes "," before CDbl. So 123.45
-                        ' becomes "123,45" and converts back to 123.45 only under a culture
-                        ' whose decimal separator is a comma.
                         zapis.Kierunek = element_J.Kierunek
-                        zapis.KwotaKierunkowa = New Decimal(CDbl(element_J.Kwota.ToString().Replace(".", ",")))
+                        zapis.KwotaKierunkowa = New Decimal(CDbl(element_J.Kwota))
                         ' In demo mode the loops end once the running count over the whole
                         ' statement reaches 10.
                         If _Czy_Wersja_Demo And ilosc_zrobionych_zapisow >= 10 Then

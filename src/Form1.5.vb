@@ -21,7 +21,8 @@ Partial Public Class Form1
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(Nowe_Pliki_Path, FileIO.SearchOption.SearchTopLevelOnly, "*.kas")
             Try
                 Dane = "1," 'w pierwszej kolumnie zawsze 1
-                Dane &= "'" & "Pozycja_" & Guid.NewGuid.ToString & "'," '2. kolumna: GUID
+                Dim Guid_Pozycji As String = "Pozycja_" & Guid.NewGuid.ToString
+                Dane &= "'" & Guid_Pozycji & "'," '2. kolumna: GUID
                 ' The file name carries the data. Characters 1-2 are the dispenser, 3-4 the
                 ' product ID, 5-10 the quantity and 18-21 the price, both in hundredths.
                 ' Characters 11-17 are not read.
@@ -70,9 +71,8 @@ Partial Public Class Form1
                 Tabela_WykonajPolecenie("Insert into dbo.JK_Tankomaty (" & Kolumny & ") values (" & Dane & ")", False, 0)
                 oo()
 
-                ' Copy or delete errors are swallowed here so they never reach the outer handler.
-                ' A file that is not deleted stays in the folder and is read again on the next
-                ' tick.
+                ' When the copy or delete fails, the row is taken back and the error goes to the
+                ' outer handler: the file stays in the folder and is read again on the next tick.
                 Try
                     ' Overwrite is on so that an earlier archived file with the same name does not
                     ' block the copy.
@@ -81,7 +81,8 @@ Partial Public Class Form1
                     ' of the two folders.
                     File.Delete(foundFile)
                 Catch ex As Exception
-                    oo()
+                    Tabela_WykonajPolecenie("Delete from dbo.JK_Tankomaty where JK_Tankomaty_Guid = '" & Guid_Pozycji & "'", False, 0)
+                    Throw
                 End Try
             Catch ex As Exception
                 _Bledy_Obsluga_Komunikatow_Catch("Błąd odczytu pliku KAS", ex, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Tlo.Czerwone, JK_Bibliotekax_4.JK_Funkcje_Graficzne._Ikona.Blad)

@@ -113,6 +113,11 @@ Public Class Form_KNT
         End With
         _Kolumny.AddNew(_Kolumna)
 
+        ' The address parts, hidden, for the edit form's fields.
+        For Each Pole In {"Knt_Miasto", "Knt_KodPocztowy", "Knt_Ulica", "Knt_NrDomu", "Knt_NrLokalu"}
+            _Kolumny.AddNew(New Kolumna_Class With {.DGV_DomyslnieWidoczna = False, .SQL_DataColumn_Select = Pole, .SQL_DataColumn_Alias = Pole, .DGV_ColumnHeaderText = Pole})
+        Next
+
         ' CROSS APPLY with TOP(1) gives each customer exactly one row, even if it has several
         ' matching attributes. ISNULL turns a missing attribute into '', so customers without one
         ' are still listed.
@@ -220,19 +225,19 @@ Public Class Form_KNT
     End Sub
 
     ''' <summary>
-    ''' This window always closes after the sub-form. OK returns the selected row's ID and NIP
-    ''' together with the vehicle number typed in the sub-form. Any other result returns Cancel with
-    ''' _KntID = -1.
+    ''' This window always closes after the sub-form. OK returns the NIP and the vehicle number
+    ''' saved in the sub-form, with the selected row's ID (-1 when no row is selected). Any other
+    ''' result returns Cancel with _KntID = -1.
     ''' </summary>
     Private Sub Button_Dodaj_Click(sender As Object, e As EventArgs) Handles Button_Dodaj.Click
         With New Form_Nowy_KNT
-            .JK_TextBox_NIP.Text = DGV_Knt.Rows(DGV_Knt.SelectedCells(0).RowIndex).Cells("NIP").Value
+            .JK_TextBox_NIP.Text = If(DGV_Knt.SelectedCells.Count > 0, DGV_Knt.Rows(DGV_Knt.SelectedCells(0).RowIndex).Cells("NIP").Value, "")
             .JK_TextBox_Nr_Samochodu.Text = _NrSamochodu
 
 
             If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                _KntID = DGV_Knt.Rows(DGV_Knt.SelectedCells(0).RowIndex).Cells("KntID").Value
-                _NIP = DGV_Knt.Rows(DGV_Knt.SelectedCells(0).RowIndex).Cells("NIP").Value
+                _KntID = If(DGV_Knt.SelectedCells.Count > 0, DGV_Knt.Rows(DGV_Knt.SelectedCells(0).RowIndex).Cells("KntID").Value, -1)
+                _NIP = .JK_TextBox_NIP.Text
                 _NrSamochodu = .JK_TextBox_Nr_Samochodu.Text
                 DialogResult = Windows.Forms.DialogResult.OK
                 Close()
@@ -241,6 +246,7 @@ Public Class Form_KNT
                 DialogResult = Windows.Forms.DialogResult.Cancel
                 Close()
             End If
+            .Dispose()
         End With
     End Sub
 
@@ -254,11 +260,11 @@ Public Class Form_KNT
             With New Form_Nowy_KNT
                 .JK_TextBox_NIP.Text = DGV_Knt.SelectedRows(0).Cells("NIP").Value
                 .JK_TextBox_Nazwa.Text = DGV_Knt.SelectedRows(0).Cells("Nazwa").Value
-                .JK_TextBox_Miasto.Text = DGV_Knt.SelectedRows(0).Cells("Adres").Value
-                .JK_TextBox_Kod_P.Text = DGV_Knt.SelectedRows(0).Cells("Adres").Value
-                .JK_TextBox_Ulica.Text = DGV_Knt.SelectedRows(0).Cells("Adres").Value
-                .JK_TextBox_Nr_Domu.Text = DGV_Knt.SelectedRows(0).Cells("Adres").Value
-                .JK_TextBox_Nr_Lokalu.Text = DGV_Knt.SelectedRows(0).Cells("Adres").Value
+                .JK_TextBox_Miasto.Text = DGV_Knt.SelectedRows(0).Cells("Knt_Miasto").Value
+                .JK_TextBox_Kod_P.Text = DGV_Knt.SelectedRows(0).Cells("Knt_KodPocztowy").Value
+                .JK_TextBox_Ulica.Text = DGV_Knt.SelectedRows(0).Cells("Knt_Ulica").Value
+                .JK_TextBox_Nr_Domu.Text = DGV_Knt.SelectedRows(0).Cells("Knt_NrDomu").Value
+                .JK_TextBox_Nr_Lokalu.Text = DGV_Knt.SelectedRows(0).Cells("Knt_NrLokalu").Value
                 .JK_TextBox_Nr_Samochodu.Text = DGV_Knt.SelectedRows(0).Cells("NrSamochodu").Value
 
                 If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
@@ -269,6 +275,7 @@ Public Class Form_KNT
 
                 Else
                 End If
+                .Dispose()
             End With
         End If
     End Sub

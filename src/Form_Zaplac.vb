@@ -273,6 +273,7 @@ Public Class Form_Zaplac
         Else
             JK_Bibliotekax_4.Module_JK_Funkcje.oo()
         End If
+        F.Dispose()
 
     End Sub
 
@@ -367,6 +368,7 @@ Public Class Form_Zaplac
         Else
             JK_Bibliotekax_4.Module_JK_Funkcje.oo()
         End If
+        F.Dispose()
 
     End Sub
 
@@ -483,6 +485,7 @@ Public Class Form_Zaplac
         Else
             Call Module_JK_Funkcje.oo()
         End If
+        Nowy.Dispose()
 
     End Sub
 
@@ -501,6 +504,7 @@ Public Class Form_Zaplac
         Else
             Call Module_JK_Funkcje.oo()
         End If
+        Nowy.Dispose()
 
     End Sub
 

@@ -16,6 +16,7 @@ Namespace CDNHlmn
         Public Property NumerPelny As String = ""
         Public Property DataDok As Date = Today
         Public Property Podmiot As Object
+        Public Property Odbiorca As Object
         Public Property TypNB As Integer
         Public Property FormaPlatnosci As Object
         Public Property MagazynZrodlowyID As Integer
@@ -37,7 +38,7 @@ Namespace CDNHlmn
                 NumerPelny = Definicja.Symbol & "/" & Nr & "/" & DataDok.Year
                 ID = Wykonaj(cn, "insert into cdn.TraNag (TrN_Rodzaj, TrN_TypDokumentu, TrN_DDfId, TrN_NumerNr, TrN_NumerPelny) values (@p0, @p1, @p2, @p3, @p4) returning TrN_TrNID", Rodzaj, TypDokumentu, Definicja.ID, Nr, NumerPelny)
             End If
-            Wykonaj(cn, "update cdn.TraNag set TrN_DataDok = @p0, TrN_PodID = @p1, TrN_FPlId = @p2, TrN_MagZrdId = @p3, TrN_Bufor = @p4, TrN_TypNB = @p5 where TrN_TrNID = @p6", DataDok, IdObiektu(Podmiot), IdObiektu(FormaPlatnosci), MagazynZrodlowyID, Bufor, TypNB, ID)
+            Wykonaj(cn, "update cdn.TraNag set TrN_DataDok = @p0, TrN_PodID = @p1, TrN_FPlId = @p2, TrN_MagZrdId = @p3, TrN_Bufor = @p4, TrN_TypNB = @p5, TrN_OdbID = @p6 where TrN_TrNID = @p7", DataDok, IdObiektu(Podmiot), IdObiektu(FormaPlatnosci), MagazynZrodlowyID, Bufor, TypNB, IdObiektu(Odbiorca), ID)
             ' Like the host, a document saved without payments gets one for its whole value in its form.
             If ZdarzeniaKB.Count = 0 Then
                 ZdarzeniaKB.Add(New OP_KASBOLib.ZdarzenieKBClass With {.FormaPlatnosci = FormaPlatnosci, .Kwota = Math.Round(Elementy.Sum(Function(e) e.Ilosc * e.CenaT), 2)})

@@ -56,7 +56,7 @@ create table cdn.PracEtaty (PRE_PreId serial primary key, PRE_PraId int not null
 -- Sales documents with their positions, attributes and payments.
 create table cdn.TraNag (TrN_TrNID serial primary key, TrN_Rodzaj int not null, TrN_TypDokumentu int not null,
   TrN_DDfId int, TrN_NumerNr int, TrN_NumerPelny varchar(50), TrN_DataDok date, TrN_PodID int,
-  TrN_FPlId int, TrN_MagZrdId int, TrN_Bufor int not null default 1, TrN_TypNB int);
+  TrN_FPlId int, TrN_MagZrdId int, TrN_Bufor int not null default 1, TrN_TypNB int, TrN_OdbID int);
 create table cdn.TraElem (TrE_TrEID serial primary key, TrE_TrNId int not null, TrE_Lp int not null,
   TrE_TwrId int not null, TrE_Ilosc numeric(15,4) not null, TrE_Cena numeric(15,2) not null);
 create table cdn.DokAtrybuty (DAt_DAtID serial primary key, DAt_TrNID int not null, DAt_Kod varchar(50) not null,

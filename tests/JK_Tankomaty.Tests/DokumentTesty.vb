@@ -33,8 +33,9 @@ Public Class DokumentTesty
                   Assert.Equal(0, f.FlowLayoutPanel1.Controls.Count)
                   Assert.Equal("0,00", f.Label_Kwota_Razem.Text)
 
-                  ' An invoice for a named customer, cash and card, out of the buffer.
+                  ' An invoice for a named customer and another receiver, cash and card, out of the buffer.
                   Dim Firma = Dodaj_Kontrahenta("FIRMA", "5250000001", "Firma Sp. z o.o.")
+                  Dim Odbiorca = Dodaj_Kontrahenta("ODBIOR", "5260000002", "Odbiorca SA")
                   Rejestr_Zapisz("Czy generować dokumenty do bufora", "Nie", False)
                   Dodaj_Towar("AAA", "Olej", 25.5D, 5D)
                   f.Button_Odswiez.PerformClick()
@@ -44,13 +45,14 @@ Public Class DokumentTesty
                   f.TextBox_NrSamochodu.Text = "WA 12345"
                   Gdy_Otwarte(Function(x) TypeOf x Is Form_Zaplac, Sub(x)
                                                                        Dim z = CType(x, Form_Zaplac)
+                                                                       z.JK_TextBox_Odb_NIP.Text = "5260000002"
                                                                        z.NumericUpDown_Gotowka.Value = 10
                                                                        Assert.Equal(15.5D, z.NumericUpDown_Fpl1.Value)
                                                                        z.Button_Zapisz.PerformClick()
                                                                    End Sub)
                   f.Button_Gotowka.PerformClick()
-                  Dim Faktura = Sql("select TrN_TrNID, TrN_TypDokumentu, TrN_NumerPelny, TrN_PodID, TrN_Bufor from cdn.TraNag where TrN_TypDokumentu = 302").Rows(0)
-                  Assert.Equal(New Object() {302, "FA/1/" & Today.Year, Firma, 0}, Faktura.ItemArray.Skip(1).ToArray)
+                  Dim Faktura = Sql("select TrN_TrNID, TrN_TypDokumentu, TrN_NumerPelny, TrN_PodID, TrN_OdbID, TrN_Bufor from cdn.TraNag where TrN_TypDokumentu = 302").Rows(0)
+                  Assert.Equal(New Object() {302, "FA/1/" & Today.Year, Firma, Odbiorca, 0}, Faktura.ItemArray.Skip(1).ToArray)
                   Assert.Equal("Nr_Samochodu WA 12345", Sql("select DAt_Kod || ' ' || DAt_WartoscTxt from cdn.DokAtrybuty where DAt_TrNID = @p0", Faktura(0)).Rows(0)(0))
                   Assert.Equal({"Gotówka 138.92", "Gotówka 10.00", "Karta 15.50"}, Platnosci())
                   Assert.False(f.TextBox_NrSamochodu.Enabled)

@@ -51,6 +51,20 @@ Public Class KasTesty
                   Assert.Equal(0, Sql("select * from dbo.JK_Tankomaty").Rows.Count)
                   Assert.Single(Directory.GetFiles(Path.Combine(Katalog, "Nowe")))
                   Assert.Equal(0, f.FlowLayoutPanel1.Controls.Count)
+
+                  ' No archive folder: the row is taken back and the file read again once there is one.
+                  File.Delete(Directory.GetFiles(Path.Combine(Katalog, "Nowe"))(0))
+                  Dodaj_Towar("Plaiwo 95", "Benzyna 95", 5.99D, Nothing)
+                  Rejestr_Zapisz("Ścieżka do zapisanych plików KAS", Path.Combine(Katalog, "Archiwum"), False)
+                  Plik("0101001234xxxxxxx0599.kas")
+                  Zamknij_Komunikat(Komunikaty)
+                  Odczyt(f)
+                  Assert.Equal(2, Komunikaty.Count)
+                  Assert.Equal(0, Sql("select * from dbo.JK_Tankomaty").Rows.Count)
+                  Directory.CreateDirectory(Path.Combine(Katalog, "Archiwum"))
+                  Odczyt(f)
+                  Assert.Equal(1, Sql("select * from dbo.JK_Tankomaty").Rows.Count)
+                  Assert.Empty(Directory.GetFiles(Path.Combine(Katalog, "Nowe")))
               End Sub)
     End Sub
 End Class

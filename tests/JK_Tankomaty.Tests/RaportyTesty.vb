@@ -28,7 +28,13 @@ Public Class RaportyTesty
                   f.Dokumenty_MT940_Wyciagi.Wyciagi.AddRange({Wyciag("jk_erp_testy", "1/2026", {Pierwsza}.Concat(Reszta).ToArray), Wyciag("jk_erp_testy", "2/2026", Pierwsza), Wyciag("inna_baza", "9/2026", Pierwsza)})
 
                   Assert.True(JK_CDN_Logowanie_OPT("KB", Nothing, New CDNBase.ApplicationClass, JK_OPT_Login))
-                  f.Dodaj_Raporty("jk_erp_testy")
+                  ' Under a culture with a decimal point the amounts stay as they are.
+                  Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+                  Try
+                      f.Dodaj_Raporty("jk_erp_testy")
+                  Finally
+                      Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pl-PL")
+                  End Try
 
                   Dim Raport = Sql("select BRp_BRpID, BRp_BRaID, BRp_NumerObcy, BRp_DataDok, BRp_DataZam, BRp_Zamkniety from cdn.BnkRaporty").Rows.Cast(Of DataRow).Single
                   Assert.Equal(New Object() {Bank, "1/2026", #12/14/2026#, #12/14/2026#, 0}, Raport.ItemArray.Skip(1).ToArray)

@@ -86,7 +86,8 @@ Public Class ZaplataTesty
                   Lista.DGV_Knt.Rows(1).Selected = True
                   Gdy_Otwarte(Function(x) TypeOf x Is Form_Nowy_KNT, Sub(x)
                                                                          Dim n = CType(x, Form_Nowy_KNT)
-                                                                         Assert.Equal({"5250000001", "Firma Sp. z o.o."}, {n.JK_TextBox_NIP.Text, n.JK_TextBox_Nazwa.Text})
+                                                                         Assert.Equal({"5250000001", "Firma Sp. z o.o.", "Warszawa", "00-001", "Prosta", "1", ""},
+                                                                                      {n.JK_TextBox_NIP.Text, n.JK_TextBox_Nazwa.Text, n.JK_TextBox_Miasto.Text, n.JK_TextBox_Kod_P.Text, n.JK_TextBox_Ulica.Text, n.JK_TextBox_Nr_Domu.Text, n.JK_TextBox_Nr_Lokalu.Text})
                                                                          n.JK_TextBox_Nazwa.Text = "Firma Nowa"
                                                                          n.JK_TextBox_Nr_Samochodu.Text = "WB 1"
                                                                          n.Button_Zapisz.PerformClick()
@@ -96,6 +97,21 @@ Public Class ZaplataTesty
                   Assert.Equal({"!NIEOKREŚLONY!", "Firma Nowa", "Inna firma"}, Kolumna(Lista.DGV_Knt, "Nazwa"))
                   Assert.Equal(Firma, Sql("select Knt_KntId from cdn.Kontrahenci where Knt_NIP = '5250000001'").Rows.Cast(Of DataRow).Single()(0))
                   Assert.Equal("WB 1", Sql("select KnA_WartoscTxt from cdn.KntAtrybuty where KnA_PodmiotId = @p0", Firma).Rows(0)(0))
+
+                  ' Add from a list that a filter left empty: the new customer's NIP comes back.
+                  Lista.TextBox_Szukaj.Text = "brak"
+                  Lista.Button_Filtruj.PerformClick()
+                  Assert.Equal(0, Lista.DGV_Knt.SelectedCells.Count)
+                  Gdy_Otwarte(Function(x) TypeOf x Is Form_Nowy_KNT, Sub(x)
+                                                                         Dim n = CType(x, Form_Nowy_KNT)
+                                                                         Assert.Equal("", n.JK_TextBox_NIP.Text)
+                                                                         n.JK_TextBox_NIP.Text = "7010000003"
+                                                                         n.JK_TextBox_Nazwa.Text = "Nowa firma"
+                                                                         n.Button_Zapisz.PerformClick()
+                                                                     End Sub)
+                  Lista.Button_Dodaj.PerformClick()
+                  Assert.Equal(DialogResult.OK, Lista.DialogResult)
+                  Assert.Equal("7010000003", Lista._NIP)
               End Sub)
     End Sub
 
