@@ -50,8 +50,8 @@ Partial Public Class Form1
             MinusSymbol_DL = JK_OPT_Sesja.CreateObject("CDN.DefinicjeDokumentow").Item("DDf_Symbol='" & (Rejestr_Odczytaj("Symbol dokumentu rozchodowego", False)).ToString().Trim().ToUpper() & "'")
             Try
                 Dim element As JK_MT940_Pozycja
+                Dim ilosc_elementow As Integer = pom_Wyciag.Pozycje.Sum(Function(p) p.Elementy.Length)
                 For Each element In pom_Wyciag.Pozycje
-                    Dim ilosc_elementow As Integer = pom_Wyciag.Pozycje.Sum(Function(p) p.Elementy.Length)
                     Dim element_J As JK_MT940_Pozycja_Element
                     For Each element_J In element.Elementy
                         ilosc_zrobionych_zapisow += 1
