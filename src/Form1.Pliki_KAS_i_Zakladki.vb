@@ -161,7 +161,7 @@ Partial Public Class Form1
         JK_TextBox_NIP.Validated_PictureBox_Visible = (JK_TextBox_NIP.Text.Trim <> "") And (JK_TextBox_NIP.Text.Length <> 10)
     End Sub
 
-    Private Sub DataGridView1_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DGV_Pozycje.CellEndEdit
+    Private Sub DGV_Pozycje_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DGV_Pozycje.CellEndEdit
         ' Dots become commas before CDbl, so this parsing assumes a comma decimal separator. After
         ' this line the cell holds formatted text, not a number.
         DGV_Pozycje.Rows(e.RowIndex).Cells("DGV_Pozycje_Ilosc").Value = Format(CDbl(DGV_Pozycje.Rows(e.RowIndex).Cells("DGV_Pozycje_Ilosc").Value.ToString.Replace(".", ",")), "######0.00").Trim
@@ -176,7 +176,7 @@ Partial Public Class Form1
         DGV_Pozycje.ClearSelection()
     End Sub
 
-    Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV_Pozycje.CellContentClick
+    Private Sub DGV_Pozycje_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV_Pozycje.CellContentClick
         If DGV_Pozycje.Columns("DGV_Pozycje_Kasuj").Index = e.ColumnIndex Then
             If Not IsNothing(DGV_Pozycje.Rows(e.RowIndex).Cells("DGV_Pozycje_Guid").Value) Then
                 ' The tile control is found by its name, which is the row's Guid. Its marked state

@@ -195,7 +195,7 @@ Partial Public Class Form1
     ''' On an invoice, cash and card stay disabled while the tax number is empty. On a receipt
     ''' they are always enabled.
     ''' </summary>
-    Private Sub TextBox_NIP_TextBox_TextChanged_Event(ByVal e As EventArgs) Handles JK_TextBox_NIP.Event_TextBox_TextChanged
+    Private Sub JK_TextBox_NIP_TextBox_TextChanged_Event(ByVal e As EventArgs) Handles JK_TextBox_NIP.Event_TextBox_TextChanged
         If Me.Typ_Dokumentu_Paragon = False Then
             If Me.JK_TextBox_NIP.Text.Trim() = "" Then
                 Me.Button_Gotowka.Enabled = False

@@ -25,7 +25,7 @@ Partial Class Form_KNT
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.DGV_Knt = New System.Windows.Forms.DataGridView()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.Button_Odsiwez = New System.Windows.Forms.Button()
+        Me.Button_Odswiez = New System.Windows.Forms.Button()
         Me.Button_Zamknij = New System.Windows.Forms.Button()
         Me.Button_Edycja = New System.Windows.Forms.Button()
         Me.Button_Filtruj_Kasuj = New System.Windows.Forms.Button()
@@ -95,7 +95,7 @@ Partial Class Form_KNT
         '
         Me.GroupBox1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.GroupBox1.Controls.Add(Me.Button_Odsiwez)
+        Me.GroupBox1.Controls.Add(Me.Button_Odswiez)
         Me.GroupBox1.Controls.Add(Me.Button_Zamknij)
         Me.GroupBox1.Controls.Add(Me.Button_Edycja)
         Me.GroupBox1.Controls.Add(Me.Button_Filtruj_Kasuj)
@@ -109,22 +109,22 @@ Partial Class Form_KNT
         Me.GroupBox1.TabIndex = 12
         Me.GroupBox1.TabStop = False
         '
-        'Button_Odsiwez
+        'Button_Odswiez
         '
-        Me.Button_Odsiwez.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.Button_Odsiwez.BackgroundImage = CType(resources.GetObject("Button_Odsiwez.BackgroundImage"), System.Drawing.Image)
-        Me.Button_Odsiwez.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.Button_Odsiwez.Enabled = False
-        Me.Button_Odsiwez.FlatAppearance.BorderSize = 0
-        Me.Button_Odsiwez.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Button_Odsiwez.Font = New System.Drawing.Font("Times New Roman", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.Button_Odsiwez.Image = CType(resources.GetObject("Button_Odsiwez.Image"), System.Drawing.Image)
-        Me.Button_Odsiwez.Location = New System.Drawing.Point(8, 11)
-        Me.Button_Odsiwez.Name = "Button_Odsiwez"
-        Me.Button_Odsiwez.Size = New System.Drawing.Size(45, 38)
-        Me.Button_Odsiwez.TabIndex = 12
-        Me.Button_Odsiwez.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
-        Me.Button_Odsiwez.UseVisualStyleBackColor = True
+        Me.Button_Odswiez.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.Button_Odswiez.BackgroundImage = CType(resources.GetObject("Button_Odswiez.BackgroundImage"), System.Drawing.Image)
+        Me.Button_Odswiez.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Button_Odswiez.Enabled = False
+        Me.Button_Odswiez.FlatAppearance.BorderSize = 0
+        Me.Button_Odswiez.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Button_Odswiez.Font = New System.Drawing.Font("Times New Roman", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.Button_Odswiez.Image = CType(resources.GetObject("Button_Odswiez.Image"), System.Drawing.Image)
+        Me.Button_Odswiez.Location = New System.Drawing.Point(8, 11)
+        Me.Button_Odswiez.Name = "Button_Odswiez"
+        Me.Button_Odswiez.Size = New System.Drawing.Size(45, 38)
+        Me.Button_Odswiez.TabIndex = 12
+        Me.Button_Odswiez.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.Button_Odswiez.UseVisualStyleBackColor = True
         '
         'Button_Zamknij
         '
@@ -270,6 +270,6 @@ Partial Class Form_KNT
     Friend WithEvents Button_Edycja As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents DGV_Knt As System.Windows.Forms.DataGridView
-    Friend WithEvents Button_Odsiwez As System.Windows.Forms.Button
+    Friend WithEvents Button_Odswiez As System.Windows.Forms.Button
 #End Region
 End Class

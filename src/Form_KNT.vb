@@ -32,14 +32,14 @@ Public Class Form_KNT
     ''' <summary>
     ''' Escape goes through the close button, so the dialog result is Cancel.
     ''' </summary>
-    Private Sub Form3_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Form_KNT_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
                 Button_Zamknij.PerformClick()
         End Select
     End Sub
 
-    Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Form_KNT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         SS_Gorny.Visible = True
         SS_Dolny.Visible = False
 
@@ -127,7 +127,7 @@ Public Class Form_KNT
                                     "WHERE (CDN.DefAtrybuty.DeA_Kod = 'XML_HASLO') AND  (CDN.KntAtrybuty.KnA_PodmiotTyp = 1) " &
                                     "AND (CDN.KntAtrybuty.KnA_PodmiotId = knt_kntid) ),'') as NrSamochodu ) as x"
 
-        JKDGV_Knt = New JKDGV_Class(DGV_Knt, _Kolumny, Nothing, Button_Filtruj, Button_Filtruj_Kasuj, TextBox_Szukaj, Nothing, Button_Odsiwez, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, _Table_From, Nothing, "Knt_Kod", False, -1, Nothing, Nothing)
+        JKDGV_Knt = New JKDGV_Class(DGV_Knt, _Kolumny, Nothing, Button_Filtruj, Button_Filtruj_Kasuj, TextBox_Szukaj, Nothing, Button_Odswiez, True, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, _Table_From, Nothing, "Knt_Kod", False, -1, Nothing, Nothing)
         JKDGV_Knt.WierszSumowania_Ukryj()
 
         ' From here on, selection changes drive the enabled state of the select and edit buttons.

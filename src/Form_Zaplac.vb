@@ -12,7 +12,7 @@ Imports JK_Bibliotekax_4.Module_Komunikat
 ''' </summary>
 Public Class Form_Zaplac
     ''' <summary>
-    ''' True until Form3_Load finishes. The combo handlers return early while it is set, so
+    ''' True until Form_Zaplac_Load finishes. The combo handlers return early while it is set, so
     ''' preselecting a payment method during load does not recompute the amounts. The ValueChanged
     ''' handlers do not check it.
     ''' </summary>
@@ -41,7 +41,7 @@ Public Class Form_Zaplac
     End Sub
 
 
-    Private Sub Form3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Form_Zaplac_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
                 Button_Zamknij.PerformClick()
@@ -67,7 +67,7 @@ Public Class Form_Zaplac
         End Select
     End Sub
 
-    Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Form_Zaplac_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         SS_Gorny.Visible = True
         SS_Dolny.Visible = False
 
@@ -378,7 +378,7 @@ Public Class Form_Zaplac
     ''' line then overwrites it with the old cash. Example: due 100, cash 120 gives cash 0, Fpl1
     ''' 120, change 20,00.
     ''' </summary>
-    Private Sub Button_Gotowka_do_Karta_Click(sender As Object, e As EventArgs) Handles Button_Gotowka_do_Fpl1.Click
+    Private Sub Button_Gotowka_do_Fpl1_Click(sender As Object, e As EventArgs) Handles Button_Gotowka_do_Fpl1.Click
         Dim Gotowka As Double = NumericUpDown_Gotowka.Value
         Dim Karta As Double = NumericUpDown_Fpl1.Value
 
