@@ -48,7 +48,6 @@ Partial Public Class Form1
 
 
         ' Numerator
-        Numerator = New OP_KASBOLib.Numerator
         Numerator = Dokument.Numerator
 
         If Typ_Dokumentu_Paragon = True Then
@@ -73,13 +72,13 @@ Partial Public Class Form1
         Dokument.MagazynZrodlowyID = CInt(Rejestr_Odczytaj("Numer ID magazynu towarów", False).ToString.Trim)
         Dokument.Bufor = 1
 
-        Dim kin
+        Dim Atrybut
         ' The vehicle attribute is added only for a non-blank number. The value is stored
         ' untrimmed.
         If TextBox_NrSamochodu.Text.Trim <> "" Then
-            kin = Dokument.Atrybuty.AddNew()
-            kin.Kod = Rejestr_Odczytaj("Kod atrybutu dokumentu dla numeru samochodu", False).ToString.Trim
-            kin.Wartosc = TextBox_NrSamochodu.Text
+            Atrybut = Dokument.Atrybuty.AddNew()
+            Atrybut.Kod = Rejestr_Odczytaj("Kod atrybutu dokumentu dla numeru samochodu", False).ToString.Trim
+            Atrybut.Wartosc = TextBox_NrSamochodu.Text
         End If
 
 

@@ -107,7 +107,7 @@ Partial Public Class Form1
         ' Takes the database name from the connection string. Everything after "Initial Catalog="
         ' is kept and then cut at the first ";", e.g. "Data Source=S;Initial Catalog=ABC;User
         ' ID=u" -> "ABC". Mid throws if the key is absent, because InStr then returns 0.
-        baza = If(_Wspolpraca_Z_Optima, Mid(Connection_Baza.ConnectionString, InStr(Connection_Baza.ConnectionString, "Initial Catalog=")).Replace("Initial Catalog=", ""), Mid(Connection_Baza.ConnectionString, InStr(Connection_Baza.ConnectionString, "Initial Catalog=")).Replace("Initial Catalog=", ""))
+        baza = Mid(Connection_Baza.ConnectionString, InStr(Connection_Baza.ConnectionString, "Initial Catalog=")).Replace("Initial Catalog=", "")
         baza = baza.Split(";")(0)
 
         ' The flag is keyed by database name and application version, so the schema step runs once

@@ -258,7 +258,7 @@ Partial Public Class Form1
         For i = 0 To Me.DGV_Pozycje.Rows.Count() - 1
             Dim wes_wiersz As DataGridViewRow = Me.DGV_Pozycje.Rows.Item(i)
             For Each element As Tankomat1 In Me.FlowLayoutPanel1.Controls
-                If wes_wiersz.Cells("DGV_Pozycje_Guid").Value = element.Name() Then
+                If wes_wiersz.Cells("DGV_Pozycje_Guid").Value = element.Name Then
                     element.PictureBox_Zaznaczony.Image = My.Resources.Resources.Puste_32x32
                     element.PictureBox_Zaznaczony.Tag = False
                     element.BackgroundImage = My.Resources.Resources.Grad_niebieski_Jasny2
@@ -293,7 +293,7 @@ Partial Public Class Form1
                     Dim obiekt As New Tankomat1
                     obiekt.BorderStyle = BorderStyle.FixedSingle
                     obiekt.Visible = True
-                    obiekt.Name() = element.Item("JK_Tankomaty_Guid")
+                    obiekt.Name = element.Item("JK_Tankomaty_Guid")
                     obiekt.Label_Nazwa_Paliwa.Tag = element.Item("JK_Tankomaty_TwrID")
                     ' A product id matching none of the four fuels leaves the icon and fuel
                     ' label empty.

@@ -40,16 +40,6 @@ Partial Public Class Form1
     Friend WithEvents DGV_Pozycje_Wartosc As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DGV_Pozycje_Kasuj As System.Windows.Forms.DataGridViewImageColumn
 
-#Region "Funkcje procedury"
-
-#End Region
-#Region "Dokumenty MT940 Wyciagi"
-#End Region
-
-#Region "PLUS X"
-
-#End Region
-
     'Zmienne
 
 

@@ -59,7 +59,7 @@ Public Class Form_Zaplac
                 End If
             Case Keys.F12
                 Button_Zapisz.PerformClick()
-            Case Keys.Enter, Keys.Enter
+            Case Keys.Enter, Keys.Return
                 If e.Control = True Then
                 Else
                 End If
